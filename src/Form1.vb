@@ -275,6 +275,7 @@ Public Class Form1
             s = sr.ReadLine()
 
         Loop
+        sr.Close()
 
         ' Reset ui
         Me.Lb_Results.Items.Clear()
