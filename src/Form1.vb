@@ -220,7 +220,7 @@ Public Class Form1
     Private Sub Txt_Wildcard_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Wildcard.KeyPress
         ' Stops the Enter character from reaching the text box, since KeyDown has already started
         ' the search.
-        If e.KeyChar = ChrW(13) Or e.KeyChar = ChrW(10) Then
+        If e.KeyChar = ControlChars.Cr Or e.KeyChar = ControlChars.Lf Then
             e.Handled = True
         End If
     End Sub
